@@ -763,4 +763,13 @@ Public Class BioCertAPI
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The payload that Identify read from the print; VariantType.Null when it read none.
+    ''' </summary>
+    Public ReadOnly Property PayloadData() As Object
+        Get
+            Return pPayloadData
+        End Get
+    End Property
+
 End Class 'end class BioCertAPI

@@ -112,7 +112,7 @@ Imports System.Text
                 ' The five fields are fetched only on ERROR_NONE. Each is its own request and
                 ' reply on the same socket, so they run strictly one after another, after the
                 ' status reply.
-                If CDbl(strReceived) = BioCertAPI.eBioCert_Error.ERROR_NONE Then
+                If CDbl(strReceived) = BioCertAPI.eBioCert_Error.BioCertERROR_NONE Then
                     BioCertAPI.pID = CInt(Val(GetValue(tcpS, "ID" & Chr(254))))
                     BioCertAPI.pFIR = GetValue(tcpS, "FIR" & Chr(254))
                     BioCertAPI.pAlpha = GetValue(tcpS, "FkAlpha" & Chr(254))
@@ -150,7 +150,9 @@ Imports System.Text
             If tcpConn.Connected Then
                 Dim aByteSend As [Byte]() = ConvertStringToByteArray(strToSend)
                 tcpS.Send(aByteSend, 0, aByteSend.Length, SocketFlags.None)
-                ' Reads at most what has already arrived, capped at the 1025-byte buffer.
+                ' Waits for the reply, then reads at most what has arrived, capped at the 1025-byte
+                ' buffer.
+                tcpS.Poll(-1, SelectMode.SelectRead)
                 Dim intBytes As Integer = tcpS.Receive(bReceivedBytes, 0, Math.Min(tcpS.Available, bReceivedBytes.Length), SocketFlags.None)
                 ' use polling.
                 Do While tcpS.Poll(100, SelectMode.SelectRead) = True

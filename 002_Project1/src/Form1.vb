@@ -101,6 +101,72 @@ Friend Class Form1
 
     End Sub
 
+    Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+
+        Try
+
+            objBioCert.ValidationFromAdmin = chkAdminValidation.Checked
+            objBioCert.Enroll(IIf(role1.Text = "1", BioCertAPI.eRole.ROLE_ADMIN, BioCertAPI.eRole.ROLE_USER), Fkalpha1.Text, Convert.ToInt32(FkNumeric1.Text), PayLoad1.Text)
+            Text1.Text = "SUCCESS"
+
+        Catch Excep As BioCertException
+            Text1.Text = "ERROR"
+            MessageBox.Show(Excep.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Catch Excep1 As Exception
+            Text1.Text = "ERROR"
+            MessageBox.Show(Excep1.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+
+    End Sub
+
+    Private Sub cmdVerify_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+
+        Try
+
+            Dim intStart As Integer = Environment.TickCount
+            objBioCert.IdentifyDisplayMode = IIf(chkShowCapture.Checked, BioCertAPI.eIdentifyDisplayModeType.CAPTURE_DISPLAY_ON, BioCertAPI.eIdentifyDisplayModeType.CAPTURE_DISPLAY_OFF)
+            objBioCert.Identify()
+            txtTime.Text = (Environment.TickCount - intStart) & " ms"
+            Role2.Text = objBioCert.Role
+            FkNumeric2.Text = objBioCert.FkNumeric
+            FkAlpha2.Text = objBioCert.FkAlpha
+            ' PayloadData holds VariantType.Null when the print has no payload.
+            PayLoad2.Text = IIf(TypeOf objBioCert.PayloadData Is String, objBioCert.PayloadData, "")
+            Text2.Text = "SUCCESS"
+
+        Catch Excep As BioCertException
+            Text2.Text = "ERROR"
+            MessageBox.Show(Excep.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Catch Excep1 As Exception
+            Text2.Text = "ERROR"
+            MessageBox.Show(Excep1.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Runs on its own thread while End Mode auto is enabled. The short capture timeout lets it
+    ''' notice the end soon; controls are changed on the form's thread.
+    ''' </summary>
+    Private Sub ModeAuto()
+
+        objBioCert.CaptureTimeout = 1000
+        Do While cmdModeAutoEnd.Enabled
+            Try
+
+                objBioCert.Identify()
+                Me.Invoke(New MethodInvoker(Sub() PayLoad3.Text = IIf(TypeOf objBioCert.PayloadData Is String, objBioCert.PayloadData, "")))
+
+            Catch Excep As BioCertException When Excep.ErrorNumber = BioCertException.eBioCert_Error.CAPTURE_TIMEOUT Or Excep.ErrorNumber = BioCertException.eBioCert_Error.ERROR_IDENTIFICATION_FAIL
+            Catch Excep1 As Exception
+                Me.Invoke(New MethodInvoker(Sub() PayLoad3.Text = "ERROR"))
+                MessageBox.Show(Excep1.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Do
+            End Try
+        Loop
+
+    End Sub
+
     Private Sub cmdRemove_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRemove.Click
 
         Try
