@@ -150,9 +150,7 @@ Imports System.Text
             If tcpConn.Connected Then
                 Dim aByteSend As [Byte]() = ConvertStringToByteArray(strToSend)
                 tcpS.Send(aByteSend, 0, aByteSend.Length, SocketFlags.None)
-                ' Waits for the reply, then reads at most what has arrived, capped at the 1025-byte
-                ' buffer.
-                tcpS.Poll(-1, SelectMode.SelectRead)
+                ' Reads at most what has already arrived, capped at the 1025-byte buffer.
                 Dim intBytes As Integer = tcpS.Receive(bReceivedBytes, 0, Math.Min(tcpS.Available, bReceivedBytes.Length), SocketFlags.None)
                 ' use polling.
                 Do While tcpS.Poll(100, SelectMode.SelectRead) = True
