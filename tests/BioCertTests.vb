@@ -186,6 +186,15 @@ Public Class BioCertTests
         Assert.Equal(BioCertException.eBioCert_Error.DEVICE_OPEN_FAIL, Fails(AddressOf api.Identify))
     End Sub
 
+    <Fact> Public Sub EmptyFieldsComeBackEmpty()
+        Touch("ann")
+        api.Enroll(BioCertAPI.eRole.ROLE_USER, "", 3, "")
+        Touch("ann")
+        api.Identify()
+        Assert.Equal("", api.FkAlpha)
+        Assert.Equal(3, api.FkNumeric)
+    End Sub
+
     <Fact> Public Sub FailedIdentifyClearsThePreviousPerson()
         Touch("ann")
         api.Enroll(BioCertAPI.eRole.ROLE_ADMIN, "ann", 7, "hello")

@@ -150,8 +150,12 @@ Imports System.Text
             If tcpConn.Connected Then
                 Dim aByteSend As [Byte]() = ConvertStringToByteArray(strToSend)
                 tcpS.Send(aByteSend, 0, aByteSend.Length, SocketFlags.None)
-                ' Reads at most what has already arrived, capped at the 1025-byte buffer.
-                Dim intBytes As Integer = tcpS.Receive(bReceivedBytes, 0, Math.Min(tcpS.Available, bReceivedBytes.Length), SocketFlags.None)
+                ' Waits up to RemoteTimeOut milliseconds for the reply, since an empty value comes as
+                ' no bytes at all, then reads at most what has arrived, capped at the 1025-byte buffer.
+                Dim intBytes As Integer = 0
+                If tcpS.Poll(BioCertAPI.pRemoteTimeOut * 1000, SelectMode.SelectRead) Then
+                    intBytes = tcpS.Receive(bReceivedBytes, 0, Math.Min(tcpS.Available, bReceivedBytes.Length), SocketFlags.None)
+                End If
                 ' use polling.
                 Do While tcpS.Poll(100, SelectMode.SelectRead) = True
                     strReceived += System.Text.Encoding.ASCII.GetString(bReceivedBytes, 0, intBytes)
