@@ -12,6 +12,9 @@ Public Class BioCertTests
         Environment.SetEnvironmentVariable("SECUBSP_SENSOR", sensor)
         api = New BioCertAPI("127.0.0.1", StartServer())
         form.Show()
+        ' A message box from a failed job is closed after a while, so that its test fails.
+        Dim closer As New Timer With {.Interval = 3000, .Enabled = True}
+        AddHandler closer.Tick, Sub() Array.ForEach(Application.OpenForms.OfType(Of Form).Where(Function(box) TypeOf box IsNot Form1).ToArray(), Sub(box) box.Close())
     End Sub
 
     Private Shared Function StartServer() As Integer
@@ -56,13 +59,13 @@ Public Class BioCertTests
 
     <Fact> Public Sub EnrollStoresTheRecord()
         form.chkAdminValidation.Checked = False
-        FillEnroll("1", "12", "ann", "p1")
+        FillEnroll("1", "12", "anné", "p1")
         Touch("ann")
         form.Command1.PerformClick()
         Assert.Equal("SUCCESS", form.Text1.Text)
         Touch("ann")
         api.Identify()
-        Assert.Equal("ann", api.FkAlpha)
+        Assert.Equal("anné", api.FkAlpha)
         Assert.Equal(12, api.FkNumeric)
         Assert.Equal(BioCertAPI.eRole.ROLE_ADMIN, api.Role)
         Assert.Equal("p1", api.PayloadData)
@@ -128,8 +131,8 @@ Public Class BioCertTests
     End Sub
 
     <Fact> Public Sub RemoveNumericRemovesTheRecord()
-        Enrol("ann", 41)
-        form.FkNumeric3.Text = "41"
+        Enrol("ann", 40000)
+        form.FkNumeric3.Text = "40000"
         form.cmdRemoveNum.PerformClick()
         Assert.Equal("SUCCESS", form.Text5.Text)
         AssertGone("ann")
@@ -181,16 +184,18 @@ Public Class BioCertTests
         Assert.Equal(BioCertException.eBioCert_Error.ERROR_NOT_IN_DB, Fails(Sub() api.RemoveKeyAlpha("nobody")))
         AssertGone("nobody")
         api.CaptureTimeout = 200
+        Assert.Equal(BioCertException.eBioCert_Error.CAPTURE_TIMEOUT, Fails(Sub() api.Enroll(BioCertAPI.eRole.ROLE_USER, "bob", 2)))
         Assert.Equal(BioCertException.eBioCert_Error.CAPTURE_TIMEOUT, Fails(AddressOf api.Identify))
         IO.File.Delete(sensor)
         Assert.Equal(BioCertException.eBioCert_Error.DEVICE_OPEN_FAIL, Fails(AddressOf api.Identify))
     End Sub
 
     <Fact> Public Sub EmptyFieldsComeBackEmpty()
-        Touch("ann")
-        api.Enroll(BioCertAPI.eRole.ROLE_USER, "", 3, "")
-        Touch("ann")
-        api.Identify()
+        Touch("ann", "ann")
+        Assert.True(Task.Run(Sub()
+                                 api.Enroll(BioCertAPI.eRole.ROLE_USER, "", 3, "")
+                                 api.Identify()
+                             End Sub).Wait(5000))
         Assert.Equal("", api.FkAlpha)
         Assert.Equal(3, api.FkNumeric)
     End Sub
@@ -208,13 +213,35 @@ Public Class BioCertTests
         Assert.False(TypeOf api.PayloadData Is String)
     End Sub
 
-    <Fact> Public Sub NoServerListeningFailsTheCall()
+    <Fact> Public Sub ServerFailuresFailTheCall()
+        Dim serverPort As Integer = api.RemotePort
         Dim closed As New Sockets.TcpListener(IPAddress.Loopback, 0)
         closed.Start()
         api.RemotePort = CType(closed.LocalEndpoint, IPEndPoint).Port
         closed.Stop()
-        Touch("ann")
+        Touch("ann", "ann")
         Assert.ThrowsAny(Of Sockets.SocketException)(Sub() api.Enroll(BioCertAPI.eRole.ROLE_USER, "ann", 1))
+        Assert.ThrowsAny(Of Sockets.SocketException)(AddressOf api.Identify)
+        ' The reader was closed again, so the next call goes through.
+        api.RemotePort = serverPort
+        AssertGone("ann")
+
+        ' A server that closes its side of the connection after the status reply.
+        Dim closing As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        closing.Start()
+        api.RemotePort = CType(closing.LocalEndpoint, IPEndPoint).Port
+        Task.Run(Sub()
+                     Using peer As Sockets.Socket = closing.AcceptSocket()
+                         peer.Receive(New Byte(1023) {})
+                         peer.Send(Text.Encoding.ASCII.GetBytes("0"))
+                         peer.Shutdown(Sockets.SocketShutdown.Send)
+                         Do While peer.Receive(New Byte(1023) {}) > 0
+                         Loop
+                     End Using
+                 End Sub)
+        Touch("ann")
+        Dim identify As Task = Task.Run(Sub() api.Identify())
+        Assert.IsType(Of InvalidCastException)(Assert.Throws(Of AggregateException)(Sub() identify.Wait(5000)).InnerException)
     End Sub
 
 End Class

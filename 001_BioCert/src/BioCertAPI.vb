@@ -487,11 +487,10 @@ Public Class BioCertAPI
                 End If
 
                 pBioCert_Error = CType(objSecuBSP.ErrorCode, eBioCert_Error)
+                objSecuBSP.CloseDevice(CInt(pDeviceTypeUser), 0)
                 If pBioCert_Error <> eBioCert_Error.BioCertERROR_NONE Then
                     Throw New BioCertException(pBioCert_Error)
                 End If
-
-                objSecuBSP.CloseDevice(CInt(pDeviceTypeUser), 0)
 
             End If
 
@@ -678,7 +677,7 @@ Public Class BioCertAPI
                 objSecuBSP.CloseDevice(CInt(pDeviceTypeUser), 0)
             End If
 
-        Catch ex As BioCertException
+        Catch ex As Exception
 
             If CheckTopAdmin = True Then
                 objSecuBSP.CloseDevice(CInt(pDeviceTypeAdmin), 0)
@@ -686,8 +685,9 @@ Public Class BioCertAPI
                 objSecuBSP.CloseDevice(CInt(pDeviceTypeUser), 0)
             End If
 
-            ' The caller gets a new exception built from the stored code, not the original
-            ' exception object.
+            ' Other failures, such as a socket error, go on as they are. For a BioCertException
+            ' the caller gets a new exception built from the stored code, not the original object.
+            If Not TypeOf ex Is BioCertException Then Throw
             Throw New BioCertException(pBioCert_Error)
         End Try
     End Sub 'end sub Identify

@@ -65,9 +65,8 @@ Imports System.Text
             If tcpS.Connected = False Then
                 Dim ipAdd As IPAddress
                 Dim iphostentry As IPHostEntry
-                ' Only the first character decides the path. A host name starting with a digit
-                ' goes to IPAddress.Parse and fails, and an empty host throws in Substring.
-                If IsNumeric((BioCertAPI.pRemoteHost).Substring(0, 1)) = False Then
+                ' A host that is not an IP address is looked up in DNS.
+                If IPAddress.TryParse(BioCertAPI.pRemoteHost, ipAdd) = False Then
                     iphostentry = Dns.Resolve(BioCertAPI.pRemoteHost)
                     ' Only the first resolved address is tried. The socket is IPv4, so that
                     ' address must be IPv4.
@@ -81,18 +80,20 @@ Imports System.Text
                 Throw New Exception("Already Connected")
             End If
         Catch MyError As Exception
+            tcpS.Close()
             Throw MyError
         End Try
     End Sub
 
     ''' <summary>
-    ''' Shutdown stops traffic but does not close tcpS. Connect replaces it with a new socket.
+    ''' Shutdown stops traffic and Close frees tcpS. Connect makes a new socket.
     ''' </summary>
     Public Sub Disconnect()
         Try
             '1 hace que se permitan envios pero no recibo
             '2 no me mandan ni yo tampoco
             tcpS.Shutdown(SocketShutdown.Both)
+            tcpS.Close()
         Catch MyError As Exception
             Throw MyError
         End Try
@@ -152,16 +153,17 @@ Imports System.Text
                 tcpS.Send(aByteSend, 0, aByteSend.Length, SocketFlags.None)
                 ' Waits up to RemoteTimeOut milliseconds for the reply, since an empty value comes as
                 ' no bytes at all, then reads at most what has arrived, capped at the 1025-byte buffer.
+                ' Each byte is one character, as ConvertStringToByteArray sends them.
                 Dim intBytes As Integer = 0
                 If tcpS.Poll(BioCertAPI.pRemoteTimeOut * 1000, SelectMode.SelectRead) Then
                     intBytes = tcpS.Receive(bReceivedBytes, 0, Math.Min(tcpS.Available, bReceivedBytes.Length), SocketFlags.None)
                 End If
-                ' use polling.
-                Do While tcpS.Poll(100, SelectMode.SelectRead) = True
-                    strReceived += System.Text.Encoding.ASCII.GetString(bReceivedBytes, 0, intBytes)
+                ' use polling. A readable socket with nothing to read was closed by the server.
+                Do While tcpS.Poll(100, SelectMode.SelectRead) = True AndAlso tcpS.Available > 0
+                    strReceived += System.Text.Encoding.GetEncoding("iso-8859-1").GetString(bReceivedBytes, 0, intBytes)
                     intBytes = tcpS.Receive(bReceivedBytes, 0, Math.Min(tcpS.Available, bReceivedBytes.Length), SocketFlags.None)
                 Loop
-                strReceived += System.Text.Encoding.ASCII.GetString(bReceivedBytes, 0, intBytes)
+                strReceived += System.Text.Encoding.GetEncoding("iso-8859-1").GetString(bReceivedBytes, 0, intBytes)
                 Return strReceived
             End If
         Catch MyError As Exception

@@ -22,11 +22,13 @@ Friend Class Form1
     End Sub
 
     Private Function GetControls(ByVal cc As ContainerControl) As ArrayList
+        al.Clear()
         AddControls(al, cc.Controls, Nothing)
         Return al
     End Function
 
     Private Function GetControls(ByVal cc As ContainerControl, ByVal ccType As Type) As ArrayList
+        al.Clear()
         AddControls(al, cc.Controls, ccType)
         Return al
     End Function
@@ -210,9 +212,9 @@ Friend Class Form1
     Private Sub cmdRemoveNum_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRemoveNum.Click
         Try
 
-            ' Empty text fails to parse, and values outside -32768..32767 (e.g. "40000") overflow.
-            ' Both are caught below and shown as ERROR.
-            objBioCert.RemoveKeyNumeric(Convert.ToInt16(FkNumeric3.Text))
+            ' Empty text fails to parse, and values outside the Integer range overflow. Both are
+            ' caught below and shown as ERROR.
+            objBioCert.RemoveKeyNumeric(Convert.ToInt32(FkNumeric3.Text))
             ClearAll()
             Text5.Text = "SUCCESS"
 

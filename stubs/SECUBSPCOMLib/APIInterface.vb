@@ -22,11 +22,18 @@ Public Class APIInterface
         Return If(Environment.GetEnvironmentVariable("SECUBSP_SENSOR"), "sensor.txt")
     End Function
 
+    Private opened As Boolean
+
+    ''' <summary>
+    ''' Fails with &amp;H1030 while the reader is open, until CloseDevice.
+    ''' </summary>
     Public Sub OpenDevice(ByVal deviceType As Integer, ByVal deviceId As Integer)
-        _ErrorCode = If(IO.File.Exists(SensorFile()), 0, &H101)
+        _ErrorCode = If(opened, &H1030, If(IO.File.Exists(SensorFile()), 0, &H101))
+        opened = opened OrElse _ErrorCode = 0
     End Sub
 
     Public Sub CloseDevice(ByVal deviceType As Integer, ByVal deviceId As Integer)
+        opened = False
         _ErrorCode = 0
     End Sub
 
