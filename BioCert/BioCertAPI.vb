@@ -458,12 +458,7 @@ Public Class BioCertAPI
     ''' </summary>
     Public Overridable Sub Enroll(ByVal enumRole As eRole, ByVal strAlpha As String, ByVal intNumeric As Integer, ByVal oPayload As Object)
         Dim blnValidate As Boolean
-        Dim blnInDB As Boolean
         Dim strFir As String
-        Dim strVerFir As String
-        Dim lngKeyNumeric As Long
-        Dim strKeyAlfa As String
-        Dim enumRoleType As eRole
 
         Try
 
@@ -478,7 +473,6 @@ Public Class BioCertAPI
 
             If (pBioCert_Error = eBioCert_Error.BioCertERROR_NONE) Then
 
-                Dim VerFir As String = ""
                 ' An empty payload enrols the print with no payload attached.
                 If oPayload = "" Then
                     objSecuBSP.Enroll(Nothing)
@@ -497,11 +491,7 @@ Public Class BioCertAPI
             If pBioCert_Error = eBioCert_Error.BioCertERROR_NONE Then
                 ' The template text is read from the COM object after enrolment; this same
                 ' string is what the server stores.
-                strVerFir = objSecuBSP.FIRTextData
-                strFir = strVerFir
-                lngKeyNumeric = intNumeric
-                strKeyAlfa = strAlpha
-                enumRoleType = enumRole
+                strFir = objSecuBSP.FIRTextData
 
                 If pValidationFromAdmin Then
                     ' There is no retry count; the loop ends only when an admin is identified
@@ -532,11 +522,10 @@ Public Class BioCertAPI
                 objSecuBSP.SetSkinResource("SBSP2_BC.dll")
 
                 If blnValidate Then
-                    Dim strLoadVerFir As String = strVerFir
                     ' Each server call connects and disconnects on its own; no connection is
                     ' kept between calls.
                     objBioCertServer.Connect()
-                    pBioCert_Error = CType(objBioCertServer.EnrollFIR(strFir, lngKeyNumeric, strKeyAlfa, enumRoleType, True), eBioCert_Error)
+                    pBioCert_Error = CType(objBioCertServer.EnrollFIR(strFir, intNumeric, strAlpha, enumRole, True), eBioCert_Error)
                     objBioCertServer.Disconnect()
                     If pBioCert_Error <> eBioCert_Error.BioCertERROR_NONE Then
                         Throw New BioCertException(pBioCert_Error)
@@ -598,9 +587,6 @@ Public Class BioCertAPI
     ''' capture is matched against FIR to read its payload.
     ''' </summary>
     Public Overridable Sub Identify(ByVal CheckTopAdmin As Boolean)
-        Dim intID As Integer
-        Dim strFir As String
-
         Try
             ' Cleared first so that a failed identify leaves none of the previous person's
             ' values in the shared fields.
