@@ -262,7 +262,7 @@ Public Class BioCertAPI
     ''' </summary>
     Public ReadOnly Property Version() As String
         Get
-            Return CStr(System.Environment.Version.ToString)
+            Return System.Environment.Version.ToString
         End Get
     End Property
 
@@ -558,8 +558,6 @@ Public Class BioCertAPI
         ' only the not-admin result comes back as a value.
         Identify(True)
 
-        pBioCert_Error = pBioCert_Error
-
         If pBioCert_Error = eBioCert_Error.BioCertERROR_IS_TOPADMIN Then
             pBioCert_Error = eBioCert_Error.BioCertERROR_ADMIN_VALIDATION
             Return pBioCert_Error
@@ -726,12 +724,10 @@ Public Class BioCertAPI
 
     Public Sub New()
         MyClass.New(pRemoteHost, pRemotePort)
-        Exit Sub
     End Sub
 
     Public Sub New(ByVal strRemoteServer As String)
         MyClass.New(strRemoteServer, pRemotePort)
-        Exit Sub
     End Sub
 
     Public Sub New(ByVal strRemoteServer As String, ByVal intRemotePort As Integer)
