@@ -616,7 +616,7 @@ Public Class BioCertAPI
                 End If
             End If
 
-            If objSecuBSP.ErrorCode = 0 Then
+            If objSecuBSP.ErrorCode = eBioCert_Error.BioCertERROR_NONE Then
 
                 szFIRTextData = objSecuBSP.FIRTextData
 
