@@ -241,15 +241,11 @@ Friend Class Form1
 
 
     Private Sub txtHostName_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtHostName.Validating
-        Dim Cancel As Boolean = eventArgs.Cancel
         objBioCert.RemoteHost = txtHostName.Text
-        eventArgs.Cancel = Cancel
     End Sub
 
     Private Sub txtHostPort_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtHostPort.Validating
-        Dim Cancel As Boolean = eventArgs.Cancel
         objBioCert.RemotePort = txtHostPort.Text
-        eventArgs.Cancel = Cancel
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
