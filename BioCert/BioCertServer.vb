@@ -71,8 +71,6 @@ Imports System.Text
                     ' Only the first resolved address is tried. The socket is IPv4, so that
                     ' address must be IPv4.
                     ipAdd = iphostentry.AddressList(0)
-                Else
-                    ipAdd = IPAddress.Parse(BioCertAPI.pRemoteHost)
                 End If
                 Dim remoteEP As New IPEndPoint(ipAdd, BioCertAPI.pRemotePort)
                 tcpS.Connect(remoteEP)
