@@ -12,7 +12,7 @@ Public Class Server
 
     Private ReadOnly records As New List(Of Record)
     Private ReadOnly matcher As New SECUBSPCOMLib.APIInterface
-    Private ReadOnly bytesAsChars As Text.Encoding = Text.Encoding.GetEncoding(28591)
+    Private ReadOnly bytesAsChars As Text.Encoding = Text.Encoding.GetEncoding("iso-8859-1")
     Private lastID As Integer = 0
     Public ReadOnly Listener As TcpListener
 
